@@ -139,7 +139,7 @@ Public Class frmColor
     Private Sub picRGB_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRGB_R.MouseMove, picRGB_G.MouseMove, picRGB_B.MouseMove, picRGB_A.MouseMove
         If RGBIsDown Then
             Dim PBox As PictureBox = CType(sender, PictureBox)
-            Dim New_X As Integer = ToBounds(e.X, 0, PBox.Width)
+            Dim New_X As Integer = mdlUserInterface.ToBounds(e.X, 0, PBox.Width)
             Dim PInd As PictureBox = Nothing
 
             If sender Is picRGB_R Then

@@ -284,8 +284,9 @@ CleanUp:
     ''' </summary>
     Private Sub UpdatePreviewThumbnail()
 
-        Dim vex, vey, i, j, xDiff, yDiff, nCopy As Integer
-        Dim msi, mst As Integer
+        Dim vex, vey, j, xDiff, yDiff As Integer
+        Dim msi As Integer
+        Dim mst, i, nCopy As Long
 
         ' extract the region to be shown from the main display image and set that to the preview image
         Dim src As Rectangle = pnlPreviewBox.ClientRectangle    ' region of the PreviewBox
@@ -340,14 +341,14 @@ CleanUp:
             If bmBackupLock.Stride > bmThumbLock.Stride Then msi = bmThumbLock.Stride Else msi = bmBackupLock.Stride
 
             ' setup loop variables
-            mst = CInt(bmBackupLock.Scan0.ToInt32) + (yDiff * bmBackupLock.Stride)
+            mst = bmBackupLock.Scan0.ToInt64 + (yDiff * bmBackupLock.Stride)
 
             For j = 0 To vey - 1
 
                 i = mst + (j * bmBackupLock.Stride) + (xDiff * 4)
                 ' The destination rows are spaced by msi. A 200 pixel wide thumbnail gives msi 800
                 ' bytes.
-                nCopy = CInt(bmThumbLock.Scan0.ToInt32) + (j * msi)
+                nCopy = bmThumbLock.Scan0.ToInt64 + (j * msi)
                 CopyMemory(New IntPtr(nCopy), New IntPtr(i), msi)
 
             Next
