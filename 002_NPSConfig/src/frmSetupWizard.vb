@@ -127,7 +127,7 @@ Public Class frmSetupWizard
                     txtDestination.Text = InstallConfig.GetString("Paths", "AppPath", "C:\Program Files\Zentavia\NPS30")
                 ElseIf optInstallationTypeSingleUser.Checked Then
                     ' Single user installation
-                    txtDestination.Text = InstallConfig.GetString("Paths", "AppPath", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Zentavia\NPS30"))
+                    txtDestination.Text = InstallConfig.GetString("Paths", "AppPath", IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Zentavia\NPS30"))
                 ElseIf optInstallationTypeStandalone.Checked Then
                     ' Standalone installation
                     txtDestination.Text = ""
@@ -193,6 +193,64 @@ Public Class frmSetupWizard
         End Select
     End Sub
 
+    ' INSTALLATION
+    Private Sub StartInstall()
+        ' Only a Full installation relaunches elevated straight into this action
+        If StartPage = "actionInstall" Then optInstallationTypeFull.Checked = True
+
+        ' Without the advanced pages, the destination and the options come from the session
+        If CurrentStep <> "pagInstallOptions" Then
+            If txtDestination.Text = "" Then LoadStep("pagDestination", True)
+            LoadStep("pagInstallOptions", True)
+        End If
+
+        ' Copy the package: the installer's own folder with its subfolders
+        Dim Source As String = My.Application.Info.DirectoryPath
+        Dim Destination As String = txtDestination.Text
+        frmSplash.Show()
+        frmSplash.UpdateProgressLarge("Installing NPS Image Editor...")
+        For Each SourceFile As String In IO.Directory.GetFiles(Source, "*", IO.SearchOption.AllDirectories)
+            Dim TargetFile As String = IO.Path.Combine(Destination, SourceFile.Substring(Source.Length).TrimStart(IO.Path.DirectorySeparatorChar))
+            frmSplash.UpdateProgressSmall(TargetFile)
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(TargetFile))
+            IO.File.Copy(SourceFile, TargetFile, True)
+        Next
+
+        ' Shortcuts
+        Dim Program As String = IO.Path.Combine(Destination, "NPS.exe")
+        Dim ProgramGroup As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Programs), "NPS Image Editor")
+        Dim Shell As Object = CreateObject("WScript.Shell")
+        frmSplash.UpdateProgressLarge("Creating shortcuts...")
+        If chkInstallOptionsShortcutDesktop.Checked Then CreateShortcut(Shell, IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "NPS Image Editor.lnk"), Program)
+        If chkInstallOptionsShortcutStartMenu.Checked Then CreateShortcut(Shell, IO.Path.Combine(ProgramGroup, "NPS Image Editor.lnk"), Program)
+        If chkInstallOptionsShortcutUninstall.Checked Then CreateShortcut(Shell, IO.Path.Combine(ProgramGroup, "Uninstall NPS Image Editor.lnk"), IO.Path.Combine(Destination, My.Application.Info.AssemblyName & ".exe"))
+
+        ' A full installation is always optimized
+        If optInstallationTypeFull.Checked Or chkInstallOptionsOptimize.Checked Then
+            frmSplash.UpdateProgressLarge("Optimizing NPS Image Editor...")
+            Optimize(Program)
+        End If
+
+        ' Save the choices in the session
+        InstallConfig.WriteString("Paths", "AppPath", Destination)
+        InstallConfig.WriteString("Options", "DesktopShortcut", chkInstallOptionsShortcutDesktop.Checked.ToString())
+        InstallConfig.WriteString("Options", "StartMenuGroup", chkInstallOptionsShortcutStartMenu.Checked.ToString())
+        InstallConfig.WriteString("Options", "UninstallShortcut", chkInstallOptionsShortcutUninstall.Checked.ToString())
+        InstallConfig.WriteString("Options", "Optimize", chkInstallOptionsOptimize.Checked.ToString())
+        InstallConfig.WriteString("Options", "Run", chkInstallOptionsRun.Checked.ToString())
+        InstallConfig.Save(NPSConfigFileFormat.Legacy, 0)
+
+        frmSplash.Close()
+        If chkInstallOptionsRun.Checked Then Process.Start(Program)
+    End Sub
+
+    Private Sub CreateShortcut(ByVal Shell As Object, ByVal PathLink As String, ByVal TargetPath As String)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(PathLink))
+        Dim Shortcut As Object = Shell.CreateShortcut(PathLink)
+        Shortcut.TargetPath = TargetPath
+        Shortcut.Save()
+    End Sub
+
     ' UPDATE NAVIGATION
     Private Sub UpdateNavigation()
         ' Enable back if any history is present (meaning we went here from a previous page)
@@ -212,7 +270,7 @@ Public Class frmSetupWizard
         Select Case CurrentStep
             Case "pagInstallationType"
                 ' The advanced path leads to the destination page without the elevation flag.
-                ' Elevation is only requested on the direct Full install step.
+                ' Elevation is requested on the step that installs.
                 If chkInstallationTypeAdvanced.Checked And Not optInstallationTypeStandalone.Checked Then
                     ' Show advanced pages - go to destination
                     NextStep = "pagDestination"
@@ -227,6 +285,13 @@ Public Class frmSetupWizard
                     ' Standalone - go to standalone config
                     NextStep = "pagStandaloneConfiguration"
                 End If
+            Case "pagDestination"
+                ' Advanced pages - go to the additional options
+                NextStep = "pagInstallOptions"
+            Case "pagInstallOptions"
+                ' Go to installation (a full installation requires elevation)
+                NextStep = "actionInstall"
+                NextStepRequiresElevation = optInstallationTypeFull.Checked
             Case "pagStandaloneConfiguration"
                 ' Neither temp option starts checked, so Next stays disabled until one is picked.
                 If optStandaloneConfigurationTempApp.Checked Or optStandaloneConfigurationTempSystem.Checked Then
