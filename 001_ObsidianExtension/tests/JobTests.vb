@@ -1,7 +1,7 @@
 Imports ObsidianExtension
 
 ''' <summary>
-''' One test a job of shared/JOBS.md, each through Sub Main as the host starts it.
+''' One test a job, each through Sub Main as the host starts it.
 ''' </summary>
 Public Class JobTests
     <Fact>
