@@ -127,7 +127,7 @@ Public Class frmSetupWizard
                     txtDestination.Text = InstallConfig.GetString("Paths", "AppPath", "C:\Program Files\Zentavia\NPS30")
                 ElseIf optInstallationTypeSingleUser.Checked Then
                     ' Single user installation
-                    txtDestination.Text = InstallConfig.GetString("Paths", "AppPath", IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Zentavia\NPS30"))
+                    txtDestination.Text = InstallConfig.GetString("Paths", "AppPath", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Zentavia\NPS30"))
                 ElseIf optInstallationTypeStandalone.Checked Then
                     ' Standalone installation
                     txtDestination.Text = ""
