@@ -85,6 +85,47 @@ Public Class RuleTests
         Assert.Equal(0, CInt(Picture.GetPixel(1, 2).R))
     End Sub
 
+    ''' <summary>
+    ''' A drag moves the 300 by 200 image's full-size picture in the smaller preview no further than
+    ''' its edges, and mouse up previews the region it shows.
+    ''' </summary>
+    <Fact>
+    Public Sub DraggingThePreviewStaysInsideTheImage()
+        Dim Start, Right, Left As Point
+        Dim Box As Size
+        Dim OverlayWhileDragging As Boolean = True, OverlayAfter As Boolean
+        Dim Before, After As Color
+
+        RunMain(Function(Window)
+                    Dim Dialog As frmMain = TryCast(Window, frmMain)
+                    If Dialog Is Nothing Then Return False
+                    Dim Drag = Sub(Action As String, x As Integer) GetType(Control).GetMethod("OnMouse" & Action, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.picFilterPreview, {New MouseEventArgs(MouseButtons.Left, 1, x, 50, 0)})
+                    Dialog.chkAutoPreview.Checked = True
+                    Box = Dialog.pnlPreviewBox.ClientSize
+                    Start = Dialog.picFilterPreviewL.Location
+                    ' This preview pixel shows the image's x 134, red, until the drag.
+                    Before = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(134 + Start.X, 10)
+                    Drag("Down", 100)
+                    OverlayWhileDragging = Dialog.picFilterPreview.Visible
+                    Drag("Move", 180)
+                    Right = Dialog.picFilterPreviewL.Location
+                    Drag("Move", -400)
+                    Left = Dialog.picFilterPreviewL.Location
+                    Drag("Up", -400)
+                    OverlayAfter = Dialog.picFilterPreview.Visible
+                    After = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(134 + Start.X, 10)
+                    Dialog.cmdCancel.PerformClick()
+                    Return True
+                End Function, "0", NewConfig())
+
+        Assert.False(OverlayWhileDragging)
+        Assert.Equal(New Point(0, Start.Y), Right)
+        Assert.Equal(New Point(Box.Width - 300, Start.Y), Left)
+        Assert.True(OverlayAfter)
+        Assert.Equal(Color.Red.ToArgb(), Before.ToArgb())
+        Assert.Equal(Color.Blue.ToArgb(), After.ToArgb())
+    End Sub
+
     <Fact>
     Public Sub GetThumbnailKeepsTheAspectRatio()
         Assert.Equal(New Size(200, 150), GetThumbnail(New Bitmap(800, 600), 200, 200).Size)
