@@ -605,6 +605,7 @@ CleanUp:
 
         MsgBox("The following error occurred while attempting to display a preview: " & vbCrLf & Err.Description & " (" & Err.Number & ")", MsgBoxStyle.Critical, Me.Text)
         UpdateStatus("")
+        IsBusy = False
 
     End Sub
 

@@ -106,12 +106,15 @@ Module mdlFilter
 
             If UpdateProgress Then
                 ' Polls every 16 rows; this pass fills 0-50%. DoEvents lets the Cancel click run.
-                ' Nothing has been copied back to bm when the cancel throws.
+                ' Nothing has been copied back to bm when the cancel throws, and bm is unlocked.
                 If CurY Mod 16 = 0 Then
                     frmProcessing.SetProgress(CInt(CurY / bm.Height * 50))
 
                     System.Windows.Forms.Application.DoEvents()
-                    If CancelFilter Then Throw New FilterCanceledException
+                    If CancelFilter Then
+                        bm.UnlockBits(BMD)
+                        Throw New FilterCanceledException
+                    End If
                 End If
             End If
         Next
@@ -129,7 +132,10 @@ Module mdlFilter
                     frmProcessing.SetProgress(CInt(CurX / bm.Width * 50 + 50))
 
                     System.Windows.Forms.Application.DoEvents()
-                    If CancelFilter Then Throw New FilterCanceledException
+                    If CancelFilter Then
+                        bm.UnlockBits(BMD)
+                        Throw New FilterCanceledException
+                    End If
                 End If
             End If
         Next

@@ -110,12 +110,12 @@ Module mdlFunctions
     End Function
 
     Function Normalize(ByVal v As Double, ByVal OldMax As Integer, ByVal NewMax As Integer, ByVal OldMin As Integer, ByVal NewMin As Integer) As Double
-        v += OldMin
-        OldMax += OldMin
+        v -= OldMin
+        OldMax -= OldMin
         Normalize = v
         Normalize /= OldMax
-        Normalize *= NewMax
-        Normalize -= NewMin
+        Normalize *= NewMax - NewMin
+        Normalize += NewMin
         Normalize = Math.Round(Normalize)
     End Function
 #End Region

@@ -39,9 +39,9 @@ Module mdlGeneral
     ''' The first function called by the system. Used to call user interface functions.
     ''' </summary>
     Public Sub Main()
-        ' Every failure ends in ErrorHandler, including the explicit jumps below. Only error 6
-        ' writes a return code there, so other checks either write their own code first or leave
-        ' none.
+        ' Every failure ends in ErrorHandler, including the explicit jumps below. Only errors 6
+        ' and 7 write a return code there, so other checks either write their own code first or
+        ' leave none.
         On Error GoTo ErrorHandler
 
         ' Must run before any form is created, or the visual styles do not apply to it.
@@ -117,9 +117,10 @@ Module mdlGeneral
 ErrorHandler:
         ' Closes the loading screen so it does not stay open after a failed run.
         If Not frmLoading Is Nothing Then frmLoading.Close()
-        ' Error 6 is reported to the host as an invalid image. Any other error ends the run
-        ' without a return code.
-        If Err.Number = 6 Then 'Overflow
+        ' Error 6, or the out-of-memory error 7 that an image file which cannot be decoded raises,
+        ' is reported to the host as an invalid image. Any other error ends the run without a
+        ' return code.
+        If Err.Number = 6 Or Err.Number = 7 Then
             MsgBox("Error: the specified image file """ & MainBitmapFilename & """ is not valid. The extension will now terminate.", MsgBoxStyle.Critical, ExtensionName)
             cfgf.WriteString("Return", "ErrorCode", 6)
             cfgf.WriteString("Return", "ErrorDescription", "The specified image file is not valid")

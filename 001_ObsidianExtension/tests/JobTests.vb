@@ -42,23 +42,33 @@ Public Class JobTests
         Dim Unblurred, Blurred, BlueOff As Color
         Dim Dialog As frmMain = Nothing
 
-        RunMain(Function(Window)
-                    Dialog = TryCast(Window, frmMain)
-                    If Dialog Is Nothing Then Return False
-                    Dim x As Integer = 149 + Dialog.picFilterPreviewL.Left
-                    Dialog.chkAutoPreview.Checked = True
-                    Dialog.sldRadius.Value = 0
-                    Unblurred = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(x, 10)
-                    Dialog.sldRadius.Value = 20
-                    Blurred = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(x, 10)
-                    Dialog.chkChannelBlue.Checked = False
-                    BlueOff = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(x, 10)
-                    Dialog.cboEdgeFillMode.SelectedIndex = 3
-                    Dialog.cmdReset.PerformClick()
-                    Dialog.cmdCancel.PerformClick()
-                    Return True
-                End Function, "0", NewConfig())
+        Dim Messages As List(Of String) = RunMain(Function(Window)
+                                                      Dialog = TryCast(Window, frmMain)
+                                                      ' The title is back once a failing preview's message is closed.
+                                                      If Dialog Is Nothing OrElse Dialog.Text <> "Gaussian Blur" Then Return False
+                                                      Dim x As Integer = 149 + Dialog.picFilterPreviewL.Left
+                                                      If Not Dialog.chkAutoPreview.Checked Then
+                                                          Dialog.chkAutoPreview.Checked = True
+                                                          Dialog.sldRadius.Value = 0
+                                                          Unblurred = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(x, 10)
+                                                          ' A reflected edge wider than the preview fails with a message, which is answered
+                                                          ' after this tick; the previews after it still run.
+                                                          Dialog.cboEdgeFillMode.SelectedIndex = 2
+                                                          Dialog.BeginInvoke(New MethodInvoker(Sub() Dialog.sldRadius.Value = 255))
+                                                          Return False
+                                                      End If
+                                                      Dialog.cboEdgeFillMode.SelectedIndex = 0
+                                                      Dialog.sldRadius.Value = 20
+                                                      Blurred = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(x, 10)
+                                                      Dialog.chkChannelBlue.Checked = False
+                                                      BlueOff = CType(Dialog.picFilterPreview.Image, Bitmap).GetPixel(x, 10)
+                                                      Dialog.cboEdgeFillMode.SelectedIndex = 3
+                                                      Dialog.cmdReset.PerformClick()
+                                                      Dialog.cmdCancel.PerformClick()
+                                                      Return True
+                                                  End Function, "0", NewConfig())
 
+        Assert.Single(Messages)
         Assert.Equal(Color.Red.ToArgb(), Unblurred.ToArgb())
         Assert.InRange(CInt(Blurred.B), 1, 254)
         Assert.Equal(0, CInt(BlueOff.B))
@@ -120,6 +130,8 @@ Public Class JobTests
                 End Function, "0", WhileBlurring)
 
         Assert.NotNull(Progress)
+        ' The canceled blur leaves the image unlocked and unchanged.
+        Assert.Equal(Color.Red.ToArgb(), MainBitmap.GetPixel(0, 0).ToArgb())
         Assert.False(File.Exists(Path.Combine(Path.GetDirectoryName(WhileBlurring), "return.png")))
         For Each Config As String In {FromDialog, WhileBlurring}
             Dim Ini As New IniFile(Config)
@@ -205,6 +217,10 @@ Public Class JobTests
         File.Delete(New IniFile(MissingImage).GetString("Initialization", "Image", ""))
         Assert.Single(RunMain(Nothing, "0", MissingImage))
 
+        Dim Undecodable As String = NewConfig()
+        File.WriteAllText(New IniFile(Undecodable).GetString("Initialization", "Image", ""), "not an image")
+        Assert.Single(RunMain(Nothing, "0", Undecodable))
+
         Dim Unsaveable As String = NewConfig("SilentMode=True")
         Call New IniFile(Unsaveable).WriteString("Initialization", "ReturnFilename", "/nonexistent/return.png")
         Assert.Single(RunMain(Nothing, "0", Unsaveable))
@@ -213,7 +229,7 @@ Public Class JobTests
         Dim Failing As String = NewConfig("SilentMode=True", "[Settings]", "BlurRadius=250", "EdgeFillMode=2")
         Assert.Single(RunMain(Nothing, "0", Failing))
 
-        For Each Expected In {New With {.Config = MissingImage, .Code = "53"}, New With {.Config = Unsaveable, .Code = "75"}, New With {.Config = Failing, .Code = "999"}}
+        For Each Expected In {New With {.Config = MissingImage, .Code = "53"}, New With {.Config = Undecodable, .Code = "6"}, New With {.Config = Unsaveable, .Code = "75"}, New With {.Config = Failing, .Code = "999"}}
             Dim Ini As New IniFile(Expected.Config)
             Assert.Equal(Expected.Code, Ini.GetString("Return", "ErrorCode", ""))
             Assert.NotEqual("", Ini.GetString("Return", "ErrorDescription", ""))

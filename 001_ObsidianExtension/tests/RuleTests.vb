@@ -134,6 +134,12 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub NormalizeMapsOneRangeOntoAnother()
+        Assert.Equal(50.0, Normalize(150, 200, 100, 100, 0))
+        Assert.Equal(155.0, Normalize(5, 10, 255, 0, 55))
+    End Sub
+
+    <Fact>
     Public Sub ResolveARGBFromStringReadsFourOrThreeNumbers()
         Assert.Equal(Color.FromArgb(128, 255, 0, 0), ResolveARGBFromString("128 255 0 0", Color.Empty))
         Assert.Equal(Color.FromArgb(255, 0, 0), ResolveARGBFromString("255 0 0", Color.Empty))
