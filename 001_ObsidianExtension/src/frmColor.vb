@@ -257,7 +257,9 @@ Public Class frmColor
                 g = Color2.G * (i / bm.Width) + Color1.G * (1 - i / bm.Width)
                 b = Color2.B * (i / bm.Width) + Color1.B * (1 - i / bm.Width)
                 a = Color2.A * (i / bm.Width) + Color1.A * (1 - i / bm.Width)
-                PicGraph.DrawLine(New Pen(Color.FromArgb(a, r, g, b)), i, 0, i, bm.Height)
+                Using LinePen As New Pen(Color.FromArgb(a, r, g, b))
+                    PicGraph.DrawLine(LinePen, i, 0, i, bm.Height)
+                End Using
             Next
         Else
             For i As Integer = 0 To bm.Height
@@ -265,7 +267,9 @@ Public Class frmColor
                 g = Color2.G * (i / bm.Height) + Color1.G * (1 - i / bm.Height)
                 b = Color2.B * (i / bm.Height) + Color1.B * (1 - i / bm.Height)
                 a = Color2.A * (i / bm.Height) + Color1.A * (1 - i / bm.Height)
-                PicGraph.DrawLine(New Pen(Color.FromArgb(a, r, g, b)), 0, i, bm.Width, i)
+                Using LinePen As New Pen(Color.FromArgb(a, r, g, b))
+                    PicGraph.DrawLine(LinePen, 0, i, bm.Width, i)
+                End Using
             Next
         End If
 
@@ -277,7 +281,9 @@ Public Class frmColor
     Private Sub picColor_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picColor.Paint
         ' This runs after the background image is drawn, so an alpha below 255 shows that image
         ' through the preview.
-        e.Graphics.FillRectangle(New SolidBrush(CType(sender, Panel).BackColor), e.ClipRectangle)
+        Using PreviewBrush As New SolidBrush(CType(sender, Panel).BackColor)
+            e.Graphics.FillRectangle(PreviewBrush, e.ClipRectangle)
+        End Using
     End Sub
 
     Private Sub ToolStripContainer1_ContentPanel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ToolStripContainer1.ContentPanel.Paint

@@ -273,7 +273,9 @@ CleanUp:
 
         DrawPanelGradient(pnlDialog, e.Graphics, LinearGradientMode.Vertical)
         ' The bottom border goes on row Height - 1 because that is the last visible pixel row.
-        e.Graphics.DrawLine(New Pen(PanelBorder), 0, pnlDialog.Height - 1, pnlDialog.Width, pnlDialog.Height - 1)
+        Using BorderPen As New Pen(PanelBorder)
+            e.Graphics.DrawLine(BorderPen, 0, pnlDialog.Height - 1, pnlDialog.Width, pnlDialog.Height - 1)
+        End Using
 
     End Sub
 
@@ -557,6 +559,9 @@ CleanUp:
         ' update status
         UpdateStatus("Working")
 
+        ' The preview replaced below is disposed once it is off screen, unless it is a thumbnail.
+        Dim OldPreview As Image = picFilterPreview.Image
+
         ' create a copy of the thumbnail and draw it on the viewing portbox
         If chkFitToFrame.Checked Then
 
@@ -585,6 +590,8 @@ CleanUp:
             picFilterPreview.Image = CurThumbnail.Clone
 
         End If
+
+        If Not OldPreview Is Nothing AndAlso Not OldPreview Is CurThumbnail AndAlso Not OldPreview Is ThumbnailBitmap Then OldPreview.Dispose()
 
         ' determine bounds
         Dim xDiff As Integer = IIf(MainBitmap.Width > pnlPreviewBox.ClientRectangle.Width, -picFilterPreviewL.Left, 0)

@@ -66,14 +66,14 @@ Module mdlFunctions
 
     Function HSLToColor(ByVal HSL As HSLDATA) As Color
         Dim H As Double = ToBounds(HSL.Hue, 0, 360) / 360
-        Dim S As Double = ToBounds(HSL.Saturation, 1, 256) / 255
+        Dim S As Double = ToBounds(HSL.Saturation, 0, 255) / 255
         Dim L As Double = ToBounds(HSL.Lightness, 0, 255) / 255
 
         Dim R, G, B As Double
         If S = 0 Then
-            R = 1
-            G = 1
-            B = 1
+            R = L
+            G = L
+            B = L
         Else
             Dim q As Double = IIf(L < 0.5, L * (1 + S), L + S - L * S)
             Dim p As Double = 2 * L - q

@@ -44,8 +44,10 @@ Module mdlUserInterface
 
     Public Function SkinColor(ByVal ColorName As String, ByVal DefaultColor As Color) As Color
         ' With no skin file the read below fails and the error is skipped. ColorString stays
-        ' Nothing, which compares equal to "", so the default is returned.
+        ' Nothing, which compares equal to "", so the default is returned. An entry that fails to
+        ' convert returns the default set here.
         On Error Resume Next
+        SkinColor = DefaultColor
         Dim ColorString As String = SkinConfigurationFile.GetString("ColorTable", ColorName, "")
         If ColorString = "" Then Return DefaultColor
         Return ResolveARGBFromString(ColorString, DefaultColor)
@@ -83,6 +85,8 @@ Module mdlUserInterface
             Dim brush2 As New LinearGradientBrush(Rect2, MiddleColor, EndColor, GradientMode)
             Graphics.FillRectangle(brush, New RectangleF(0, 0, Panel.Width, Panel.Height / 2))
             Graphics.FillRectangle(brush2, New RectangleF(0, Panel.Height / 2, Panel.Width, Panel.Height / 2))
+            brush.Dispose()
+            brush2.Dispose()
         ElseIf GradientMode = LinearGradientMode.Horizontal Then
             Dim Rect As New RectangleF(0, 0, Panel.Width / 2, Panel.Height)
             Dim brush As New LinearGradientBrush(Rect, StartColor, MiddleColor, GradientMode)
@@ -90,6 +94,8 @@ Module mdlUserInterface
             Dim brush2 As New LinearGradientBrush(Rect2, MiddleColor, EndColor, GradientMode)
             Graphics.FillRectangle(brush, New RectangleF(0, 0, Panel.Width / 2, Panel.Height))
             Graphics.FillRectangle(brush2, New RectangleF(Panel.Width / 2, 0, Panel.Width / 2, Panel.Height))
+            brush.Dispose()
+            brush2.Dispose()
         Else
             ' Any other mode paints nothing.
             MsgBox("unspecified gradient mode")
