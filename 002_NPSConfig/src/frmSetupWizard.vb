@@ -110,13 +110,13 @@ Public Class frmSetupWizard
                 If UAC.IsUserInAdminGroup() Then
                     ' Checking a radio button here raises CheckedChanged, which runs UpdateStep
                     ' while CurrentStep still holds the previous page; the UpdateStep call at the
-                    ' end recomputes NextStep for this page.
-                    optInstallationTypeFull.Checked = True
+                    ' end recomputes NextStep for this page. A type picked before Back stays.
+                    If Not (optInstallationTypeSingleUser.Checked Or optInstallationTypeStandalone.Checked) Then optInstallationTypeFull.Checked = True
                 Else
                     optInstallationTypeFull.Enabled = False
                     lblInstallationTypeFull.Enabled = False
                     lblInstallationTypeFullError.Visible = True
-                    optInstallationTypeSingleUser.Checked = True
+                    If Not optInstallationTypeStandalone.Checked Then optInstallationTypeSingleUser.Checked = True
                 End If
             Case "pagDestination"
                 ' Destination
