@@ -124,6 +124,8 @@ Public Class JobTests
                        Next
                        Wizard.chkInstallOptionsShortcutUninstall.Checked = False
                        Wizard.cmdWizardNext.PerformClick()
+                       ' Install closes the wizard; one still open has not installed, and the run ends.
+                       If Wizard.Visible Then Application.ExitThread()
                        Return True
                    End Function, "/install:pagInstallationType")
 
