@@ -14,7 +14,7 @@ Module mdlFilter
 
     Private Const BITS_PER_PIXEL As Integer = 32
     Private Const BYTES_PER_PIXEL As Integer = 4
-    Private Const UsePixelFormat As Integer = 2498570
+    Private Const UsePixelFormat As Integer = PixelFormat.Format32bppArgb
 
     Private Const CH_B As Integer = 0
     Private Const CH_G As Integer = 1
@@ -27,9 +27,6 @@ Module mdlFilter
                            Optional ByVal UpdateProgress As Boolean = False, _
                            Optional ByVal ClipX As Integer = -1, Optional ByVal ClipY As Integer = -1, Optional ByVal ClipWidth As Integer = -1, Optional ByVal ClipHeight As Integer = -1)
         CancelFilter = False
-
-        Dim LoopX As Integer
-        Dim LoopY As Integer
 
         Dim i As Integer
         Dim BufferSize As Integer
@@ -96,7 +93,7 @@ Module mdlFilter
             ' Weight is e^(-pi*(d/r)^2): 1 at the centre and e^-pi (about 0.043) at distance r. At
             ' radius 0 the single weight is NaN (0/0), but BlurPixel then copies pixels and never
             ' reads it.
-            Weights(i) = Math.E ^ (-(Math.PI * ((CType((i - BlurRadius), Double) / CType(BlurRadius, Double)) ^ 2)))
+            Weights(i) = Math.E ^ (-(Math.PI * (((i - BlurRadius) / BlurRadius) ^ 2)))
         Next
 
         For CurY = 0 To Height - 1
@@ -165,10 +162,10 @@ Module mdlFilter
                           ByVal Channel_Blue As Boolean, ByVal Channel_Green As Boolean, ByVal Channel_Red As Boolean, ByVal Channel_Alpha As Boolean, ByVal BlurRadius As Integer, ByVal EdgeFillMode As NPSExtensionEdgeFillMode, ByVal weights() As Double)
         Dim blue, green, red, alpha As Byte
 
-        blue = SrcBytes(0 + (y * Stride) + (x * BYTES_PER_PIXEL))
-        green = SrcBytes(1 + (y * Stride) + (x * BYTES_PER_PIXEL))
-        red = SrcBytes(2 + (y * Stride) + (x * BYTES_PER_PIXEL))
-        alpha = SrcBytes(3 + (y * Stride) + (x * BYTES_PER_PIXEL))
+        blue = SrcBytes(CH_B + (y * Stride) + (x * BYTES_PER_PIXEL))
+        green = SrcBytes(CH_G + (y * Stride) + (x * BYTES_PER_PIXEL))
+        red = SrcBytes(CH_R + (y * Stride) + (x * BYTES_PER_PIXEL))
+        alpha = SrcBytes(CH_A + (y * Stride) + (x * BYTES_PER_PIXEL))
 
         If BlurRadius > 0 Then
             Dim channel_b, channel_g, channel_r, channel_a As Double
@@ -178,11 +175,6 @@ Module mdlFilter
             Dim addr As Integer
             Dim pos As Integer
             Dim i As Integer
-
-            channel_b = 0
-            channel_g = 0
-            channel_r = 0
-            channel_a = 0
 
             channel_b = 0
             channel_g = 0
@@ -209,10 +201,10 @@ Module mdlFilter
 
                 If (isVertical AndAlso (pos >= 0 And pos < Height)) OrElse _
                    ((Not isVertical) AndAlso (pos >= 0 And pos < Width)) Then
-                    channel_b += SrcBytes(addr + 0) * weights(i)
-                    channel_g += SrcBytes(addr + 1) * weights(i)
-                    channel_r += SrcBytes(addr + 2) * weights(i)
-                    channel_a += SrcBytes(addr + 3) * weights(i)
+                    channel_b += SrcBytes(addr + CH_B) * weights(i)
+                    channel_g += SrcBytes(addr + CH_G) * weights(i)
+                    channel_r += SrcBytes(addr + CH_R) * weights(i)
+                    channel_a += SrcBytes(addr + CH_A) * weights(i)
                     total_weight += weights(i)
                 Else
                     Dim RealAddr As Integer
@@ -238,10 +230,10 @@ Module mdlFilter
                                 RealAddr = (y * Stride) + (Index * BYTES_PER_PIXEL)
                             End If
 
-                            channel_b += SrcBytes(RealAddr + 0) * weights(i)
-                            channel_g += SrcBytes(RealAddr + 1) * weights(i)
-                            channel_r += SrcBytes(RealAddr + 2) * weights(i)
-                            channel_a += SrcBytes(RealAddr + 3) * weights(i)
+                            channel_b += SrcBytes(RealAddr + CH_B) * weights(i)
+                            channel_g += SrcBytes(RealAddr + CH_G) * weights(i)
+                            channel_r += SrcBytes(RealAddr + CH_R) * weights(i)
+                            channel_a += SrcBytes(RealAddr + CH_A) * weights(i)
                             total_weight += weights(i)
                         Case NPSExtensionEdgeFillMode.Reflection
                             Dim Index As Integer
@@ -261,10 +253,10 @@ Module mdlFilter
                                 RealAddr = (y * Stride) + (Index * BYTES_PER_PIXEL)
                             End If
 
-                            channel_b += SrcBytes(RealAddr + 0) * weights(i)
-                            channel_g += SrcBytes(RealAddr + 1) * weights(i)
-                            channel_r += SrcBytes(RealAddr + 2) * weights(i)
-                            channel_a += SrcBytes(RealAddr + 3) * weights(i)
+                            channel_b += SrcBytes(RealAddr + CH_B) * weights(i)
+                            channel_g += SrcBytes(RealAddr + CH_G) * weights(i)
+                            channel_r += SrcBytes(RealAddr + CH_R) * weights(i)
+                            channel_a += SrcBytes(RealAddr + CH_A) * weights(i)
                             total_weight += weights(i)
                         Case NPSExtensionEdgeFillMode.Transparency
                             ' Uses the centre pixel's colour with alpha 1 of 255, so edges fade
@@ -285,9 +277,9 @@ Module mdlFilter
             If Channel_Alpha Then alpha = ToByte(CInt((channel_a) / (total_weight)))
         End If
 
-        ImageBytes(0 + (y * Stride) + (x * BYTES_PER_PIXEL)) = blue
-        ImageBytes(1 + (y * Stride) + (x * BYTES_PER_PIXEL)) = green
-        ImageBytes(2 + (y * Stride) + (x * BYTES_PER_PIXEL)) = red
-        ImageBytes(3 + (y * Stride) + (x * BYTES_PER_PIXEL)) = alpha
+        ImageBytes(CH_B + (y * Stride) + (x * BYTES_PER_PIXEL)) = blue
+        ImageBytes(CH_G + (y * Stride) + (x * BYTES_PER_PIXEL)) = green
+        ImageBytes(CH_R + (y * Stride) + (x * BYTES_PER_PIXEL)) = red
+        ImageBytes(CH_A + (y * Stride) + (x * BYTES_PER_PIXEL)) = alpha
     End Sub
 End Module
