@@ -149,7 +149,7 @@ Module mdlColor
         Dim Min As Double = mdlColor.Min(R, G, B)
         Dim H As Double = (Max + Min) / 2, _
             S As Double = (Max + Min) / 2
-        Dim D As Double, C As Double, _
+        Dim D As Double, _
             M As Double = (Max + Min) / 2
 
         If Max = Min Then
@@ -266,8 +266,7 @@ Module mdlColor
 
 
     Public Function Max(ByVal ParamArray Numbers() As Integer) As Integer
-        Dim LB As Integer = -1
-        LB = LBound(Numbers)
+        Dim LB As Integer = LBound(Numbers)
         If LB = -1 Then Return 0
         Dim UB As Integer = UBound(Numbers)
         ' Seeding with the first element, rather than 0, keeps all-negative lists correct.
@@ -278,8 +277,7 @@ Module mdlColor
     End Function
 
     Public Function Max(ByVal ParamArray Numbers() As Double) As Double
-        Dim LB As Integer = -1
-        LB = LBound(Numbers)
+        Dim LB As Integer = LBound(Numbers)
         If LB = -1 Then Return 0
         Dim UB As Integer = UBound(Numbers)
         Max = Numbers(LB)
@@ -289,8 +287,7 @@ Module mdlColor
     End Function
 
     Public Function Min(ByVal ParamArray Numbers() As Integer) As Integer
-        Dim LB As Integer = -1
-        LB = LBound(Numbers)
+        Dim LB As Integer = LBound(Numbers)
         If LB = -1 Then Return 0
         Dim UB As Integer = UBound(Numbers)
         Min = Numbers(LB)
@@ -300,8 +297,7 @@ Module mdlColor
     End Function
 
     Public Function Min(ByVal ParamArray Numbers() As Double) As Double
-        Dim LB As Integer = -1
-        LB = LBound(Numbers)
+        Dim LB As Integer = LBound(Numbers)
         If LB = -1 Then Return 0
         Dim UB As Integer = UBound(Numbers)
         Min = Numbers(LB)

@@ -31,7 +31,7 @@ Module mdlFunctions
         l = (maxValue + minValue) / 2
         s = (maxValue + minValue) / 2
 
-        Dim hh As Double
+        Dim delta As Double
         Dim h As Double = (maxValue + minValue) / 2
 
         ' Equal channels mean grey. Hue and saturation are set to 0, which also avoids dividing by
@@ -40,19 +40,19 @@ Module mdlFunctions
             h = 0
             s = 0
         Else
-            hh = maxValue - minValue
-            s = IIf(l > 0.5, hh / (2 - maxValue - minValue), hh / (maxValue + minValue))
+            delta = maxValue - minValue
+            s = IIf(l > 0.5, delta / (2 - maxValue - minValue), delta / (maxValue + minValue))
             ' Cases are tested in order, so when two channels tie for the maximum, red wins over
             ' green and green over blue.
             Select Case maxValue
                 Case R
                     ' Adding 6 when green is below blue keeps the hue non-negative, so it wraps
                     ' into 300..360 instead. For example, (255,0,128) gives about 330.
-                    h = ((G - B) / hh) + IIf(G < B, 6, 0)
+                    h = ((G - B) / delta) + IIf(G < B, 6, 0)
                 Case G
-                    h = ((B - R) / hh) + 2
+                    h = ((B - R) / delta) + 2
                 Case B
-                    h = ((R - G) / hh) + 4
+                    h = ((R - G) / delta) + 4
             End Select
             h /= 6
         End If
