@@ -286,9 +286,9 @@ CleanUp:
     ''' </summary>
     Private Sub UpdatePreviewThumbnail()
 
-        Dim vex, vey, j, xDiff, yDiff As Integer
-        Dim msi As Integer
-        Dim mst, i, nCopy As Long
+        Dim visibleHeight, j, xDiff, yDiff As Integer
+        Dim rowBytes As Integer
+        Dim sourceStart, sourceAddress, targetAddress As Long
 
         ' extract the region to be shown from the main display image and set that to the preview image
         Dim src As Rectangle = pnlPreviewBox.ClientRectangle    ' region of the PreviewBox
@@ -305,24 +305,22 @@ CleanUp:
         If MainBitmap.Width > pnlPreviewBox.ClientRectangle.Width Then
 
             xDiff = -picFilterPreviewL.Left
-            vex = pnlPreviewBox.ClientRectangle.Width
 
         Else
 
             xDiff = 0
-            vex = MainBitmap.Width
 
         End If
 
         If MainBitmap.Height > pnlPreviewBox.ClientRectangle.Height Then
 
             yDiff = -picFilterPreviewL.Top
-            vey = pnlPreviewBox.ClientRectangle.Height
+            visibleHeight = pnlPreviewBox.ClientRectangle.Height
 
         Else
 
             yDiff = 0
-            vey = MainBitmap.Height
+            visibleHeight = MainBitmap.Height
 
         End If
 
@@ -340,18 +338,18 @@ CleanUp:
             bmThumbLock = tempThumbnail.LockBits(New Rectangle(0, 0, tempThumbnail.Width, tempThumbnail.Height), System.Drawing.Imaging.ImageLockMode.ReadWrite, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
 
             ' copy no more than the smaller of the two strides per scanline
-            If bmBackupLock.Stride > bmThumbLock.Stride Then msi = bmThumbLock.Stride Else msi = bmBackupLock.Stride
+            If bmBackupLock.Stride > bmThumbLock.Stride Then rowBytes = bmThumbLock.Stride Else rowBytes = bmBackupLock.Stride
 
             ' setup loop variables
-            mst = bmBackupLock.Scan0.ToInt64 + (yDiff * bmBackupLock.Stride)
+            sourceStart = bmBackupLock.Scan0.ToInt64 + (yDiff * bmBackupLock.Stride)
 
-            For j = 0 To vey - 1
+            For j = 0 To visibleHeight - 1
 
-                i = mst + (j * bmBackupLock.Stride) + (xDiff * 4)
-                ' The destination rows are spaced by msi. A 200 pixel wide thumbnail gives msi 800
-                ' bytes.
-                nCopy = bmThumbLock.Scan0.ToInt64 + (j * msi)
-                CopyMemory(New IntPtr(nCopy), New IntPtr(i), msi)
+                sourceAddress = sourceStart + (j * bmBackupLock.Stride) + (xDiff * 4)
+                ' The destination rows are spaced by rowBytes. A 200 pixel wide thumbnail gives
+                ' rowBytes 800.
+                targetAddress = bmThumbLock.Scan0.ToInt64 + (j * rowBytes)
+                CopyMemory(New IntPtr(targetAddress), New IntPtr(sourceAddress), rowBytes)
 
             Next
 
@@ -656,7 +654,7 @@ CleanUp:
     Private Sub ResetExtension()
 
         ' set form to loading state to prevent premature updates
-        Dim temp As Boolean = IsLoading
+        Dim WasLoading As Boolean = IsLoading
         If Not IsLoading Then IsLoading = True
 
         ' This fires ValueChanged, so lblRadius is updated even while loading. Only the preview is
@@ -669,7 +667,7 @@ CleanUp:
         chkChannelAlpha.Checked = True
 
         ' restore form state
-        IsLoading = temp
+        IsLoading = WasLoading
 
         ' update preview
         If Not IsLoading Then PreviewFilter()
