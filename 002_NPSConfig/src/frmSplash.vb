@@ -62,12 +62,12 @@ Public Class frmSplash
     Dim IsMoving As Boolean = False
     Dim RelX As Integer
     Dim RelY As Integer
-    Private Sub frmAbout2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, lblLoading1.MouseDown, lblVersion.MouseDown, lblRelease.MouseDown, lblLoading2.MouseDown
+    Private Sub frmSplash_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, lblLoading1.MouseDown, lblVersion.MouseDown, lblRelease.MouseDown, lblLoading2.MouseDown
         IsMoving = True
         RelX = e.X
         RelY = e.Y
     End Sub
-    Private Sub frmAbout2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, lblLoading1.MouseMove, lblVersion.MouseMove, lblRelease.MouseMove, lblLoading2.MouseMove
+    Private Sub frmSplash_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove, lblLoading1.MouseMove, lblVersion.MouseMove, lblRelease.MouseMove, lblLoading2.MouseMove
         If IsMoving = True Then
             ' e.X and RelX come from the same control, so the form moves by the cursor's travel:
             ' pressed at X=10 and now at X=25, the form shifts 15 pixels right.
@@ -75,7 +75,7 @@ Public Class frmSplash
             Me.Top = Me.Top + e.Y - RelY
         End If
     End Sub
-    Private Sub frmAbout2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp, lblLoading1.MouseUp, lblVersion.MouseUp, lblRelease.MouseUp, lblLoading2.MouseUp
+    Private Sub frmSplash_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp, lblLoading1.MouseUp, lblVersion.MouseUp, lblRelease.MouseUp, lblLoading2.MouseUp
         IsMoving = False
     End Sub
 

@@ -88,8 +88,7 @@ Public Class frmStart
         End Select
         ' Switches are space-separated in the order debug, safe, logged, ignoreruntime, feature;
         ' with nothing selected the command line is an empty string.
-        Dim fullargs As String = Join(Args.ToArray, " ")
-        txtCommandLine.Text = fullargs
+        txtCommandLine.Text = Join(Args.ToArray, " ")
     End Sub
 
     Private Sub cboFeature_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFeature.SelectedIndexChanged
