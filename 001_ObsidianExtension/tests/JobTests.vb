@@ -5,7 +5,7 @@ Imports ObsidianExtension
 ''' </summary>
 Public Class JobTests
     <Fact>
-    Public Sub E1_DialogShowsTheImageWithItsSavedSettings()
+    Public Sub DialogShowsTheImageWithItsSavedSettings()
         Dim Config As String = NewConfig("[Settings]", "BlurRadius=6", "EdgeFillMode=2", "Channels.Blue=False")
         Dim Dialog As frmMain = Nothing
         Dim LeftOfEdge, RightOfEdge, Preview As Color
@@ -38,7 +38,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E2_PreviewControlsRedrawThePreview()
+    Public Sub PreviewControlsRedrawThePreview()
         Dim Unblurred, Blurred, BlueOff As Color
         Dim Dialog As frmMain = Nothing
 
@@ -79,7 +79,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E3_OkSavesTheBlurredImageAndTheSettings()
+    Public Sub OkSavesTheBlurredImageAndTheSettings()
         Dim Config As String = NewConfig()
 
         RunMain(Function(Window)
@@ -104,7 +104,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E4_CancelWritesEveryReturnKeyAndKeepsTheSettings()
+    Public Sub CancelWritesEveryReturnKeyAndKeepsTheSettings()
         Dim FromDialog As String = NewConfig("[Return]", "ErrorCode=75", "Image=old.png")
         RunMain(Function(Window)
                     Dim Dialog As frmMain = TryCast(Window, frmMain)
@@ -146,7 +146,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E5_SilentModeProcessesWithTheSavedSettingsAndNoWindow()
+    Public Sub SilentModeProcessesWithTheSavedSettingsAndNoWindow()
         Dim Config As String = NewConfig("SilentMode=True", "[Settings]", "BlurRadius=4", "Channels.Red=False")
         Dim Shown As New List(Of Form)
 
@@ -165,7 +165,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E6_AboutBoxOpensBothWays()
+    Public Sub AboutBoxOpensBothWays()
         Dim Titles As New List(Of String)
         Dim Config As String = NewConfig("AboutBox=True")
         Dim CloseAbout As Func(Of Form, Boolean) = Function(Window)
@@ -182,7 +182,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E7_ColourSchemePaintsThePanels()
+    Public Sub ColourSchemePaintsThePanels()
         Dim Config As String = NewConfig("ColorScheme=" & Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
         File.WriteAllLines(New IniFile(Config).GetString("Initialization", "ColorScheme", ""), {"[ColorTable]", "PanelGradientBegin=10 20 30", "PanelGradientMiddle=10 20 30", "PanelGradientEnd=10 20 30", "WindowBase=255 40 50 60"})
         Dim Controls As Color
@@ -205,7 +205,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E8_ErrorsAreReportedToTheHost()
+    Public Sub ErrorsAreReportedToTheHost()
         ' A wrong argument count or handle ends quietly.
         Assert.Empty(RunMain(Nothing, "0"))
         Assert.Empty(RunMain(Nothing, "handle", NewConfig()))
@@ -238,7 +238,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub E9_ColourPickerReturnsTheMixedColourOnOkOnly()
+    Public Sub ColourPickerReturnsTheMixedColourOnOkOnly()
         Dim Mix As Func(Of frmColor, Button, Color) =
             Function(Picker, Answer)
                 Dim Ticker As New Timer With {.Interval = 100}

@@ -5,7 +5,7 @@ Imports NPSConfig
 ''' </summary>
 Public Class JobTests
     <Fact>
-    Public Sub N1_LauncherRunsTheChosenProgramWithTheBuiltCommandLine()
+    Public Sub LauncherRunsTheChosenProgramWithTheBuiltCommandLine()
         Dim Log As String = Path.Combine(ProgramFolder, "NPS.log")
         File.Delete(Log)
         Dim Listed As New List(Of String)
@@ -27,7 +27,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub N2_OfflineTasksOptimizeAndClearTheProgramAndItsExtensions()
+    Public Sub OfflineTasksOptimizeAndClearTheProgramAndItsExtensions()
         Dim Extensions As String = NewExtensions()
         Dim Images As String() = {Path.Combine(ProgramFolder, "NPS.exe.so"), Path.Combine(Extensions, "Blur.exe.so")}
         Dim Made As New List(Of Boolean)
@@ -55,7 +55,7 @@ Public Class JobTests
         Assert.Equal(2, Messages.Count)
     End Sub
     <Fact>
-    Public Sub N3_PortableConfigurationWritesPathsIniAndStartsTheProgram()
+    Public Sub PortableConfigurationWritesPathsIniAndStartsTheProgram()
         Dim Paths As String = Path.Combine(ProgramFolder, "paths.ini")
         Dim Log As String = Path.Combine(ProgramFolder, "NPS.log")
         File.Delete(Paths)
@@ -94,7 +94,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub N4_SetupWizardInstallsThroughTheAdvancedPages()
+    Public Sub SetupWizardInstallsThroughTheAdvancedPages()
         Dim Destination As String = Path.Combine(NewFolder(), "NPS")
         Dim Session As String = Path.Combine(NewFolder(), "install.ini")
         File.WriteAllLines(Session, {"[Paths]", "AppPath=" & Destination, "[Options]", "DesktopShortcut=False", "Run=False"})
@@ -138,7 +138,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub N5_SplashShowsProgressAndCanBeDragged()
+    Public Sub SplashShowsProgressAndCanBeDragged()
         Dim Raise As Action(Of Control, String, MouseEventArgs) = Sub(Target, Name, e) GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
         Using Splash As New frmSplash
             Splash.Show()
